@@ -149,7 +149,7 @@ Partial Class Form1
         Me.Label2.Font = New System.Drawing.Font("Tahoma", 30.0!, System.Drawing.FontStyle.Bold)
         Me.Label2.Location = New System.Drawing.Point(3, 24)
         Me.Label2.Name = "Label2"
-        Me.Label2.Size = New System.Drawing.Size(128, 44)
+        Me.Label2.Size = New System.Drawing.Size(128, 48)
         Me.Label2.Text = "12°C"
         Me.Label2.TextAlign = System.Drawing.ContentAlignment.TopCenter
         '
@@ -242,7 +242,7 @@ Partial Class Form1
         Me.Label10.Font = New System.Drawing.Font("Moon Phases", 17.0!, System.Drawing.FontStyle.Regular)
         Me.Label10.Location = New System.Drawing.Point(210, 0)
         Me.Label10.Name = "Label10"
-        Me.Label10.Size = New System.Drawing.Size(30, 27)
+        Me.Label10.Size = New System.Drawing.Size(30, 28)
         Me.Label10.Text = "D"
         '
         'Timer1

@@ -282,12 +282,11 @@ Public Class Form1
     Function luftinmb(ByVal x)
         Dim strz
         If InStr(x, " in.") Then
-            ' Drops the trailing " in." (4 chars). "29.92 in." becomes "29,92", and 29.92 * 33.85
-            ' = 1012.79, truncated to "1012 mb". The point becomes a comma before the implicit
-            ' number conversion.
+            ' Drops the trailing " in." (4 chars). "29.92 in." becomes "29.92", and 29.92 * 33.85
+            ' = 1012.79, truncated to "1012 mb". Val reads the point as the decimal separator
+            ' whatever the culture.
             strz = Mid(x, 1, Len(x) - 4)
-            strz = Replace(strz, ".", ",")
-            x = Int(strz * 33.85) & " mb"
+            x = Int(Val(strz) * 33.85) & " mb"
         End If
         Return x
     End Function
@@ -430,19 +429,19 @@ Public Class Form1
         For i = 0 To 4
             Dim paint = zx + picLuft.Width * i / 5
             Dim paint2 = picLuft.Height
-            ' The scale spans 900 to 1010 mb over the picture height. The height is negative so
-            ' the bar grows up from the bottom edge. With height 54, 950 mb gives 50*54/110 ≈ 24.5
-            ' px.
-            Dim hx2 = Int(strY(i) - 900) * picLuft.Height / 110 * hx * (-1)
-            g.FillRectangle(strinsel2, paint, paint2, balken, hx2)
+            ' The scale spans 900 to 1010 mb over the picture height. The bar is drawn from its top,
+            ' hx2 above the bottom edge, with the positive height hx2. With height 54, 950 mb gives
+            ' 50*54/110 ≈ 24.5 px.
+            Dim hx2 = Int(strY(i) - 900) * picLuft.Height / 110 * hx
+            g.FillRectangle(strinsel2, CInt(paint), CInt(paint2 - hx2), CInt(balken), CInt(hx2))
             '----------
             For i2 = picLuft.Height To 0 Step schwelle
-                g.DrawLine(Strift1, paint, i2, paint + balken, i2)
+                g.DrawLine(Strift1, CInt(paint), CInt(i2), CInt(paint + balken), CInt(i2))
             Next
         Next
         ' The reference line marks 1000 mb. With height 54 it sits at y ≈ 4.9.
         Dim y = picLuft.Height - (100 * picLuft.Height / 110) * hx
-        g.DrawLine(strift2, 0, y, picLuft.Width, y)
+        g.DrawLine(strift2, 0, CInt(y), picLuft.Width, CInt(y))
     End Sub
 
     Private Sub MenuItem6_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem6.Click
