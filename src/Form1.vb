@@ -391,7 +391,9 @@ Public Class Form1
         ' **** gfx ***
         Dim picLuft As PictureBox = PictureBox1
         Dim bmp As Bitmap = New Bitmap(PictureBox1.Width, PictureBox1.Height)
+        Dim alt = picLuft.Image
         picLuft.Image = bmp
+        If Not alt Is Nothing Then alt.Dispose()
         Dim g As Graphics = Graphics.FromImage(bmp)
 
         Dim Strift1 As Pen = New Pen(farben.color1)
@@ -442,6 +444,11 @@ Public Class Form1
         ' The reference line marks 1000 mb. With height 54 it sits at y ≈ 4.9.
         Dim y = picLuft.Height - (100 * picLuft.Height / 110) * hx
         g.DrawLine(strift2, 0, CInt(y), picLuft.Width, CInt(y))
+        g.Dispose()
+        Strift1.Dispose()
+        strift2.Dispose()
+        strinsel1.Dispose()
+        strinsel2.Dispose()
     End Sub
 
     Private Sub MenuItem6_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem6.Click
@@ -653,10 +660,10 @@ Public Class Form1
     Private Sub Timer1_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer1.Tick
         nx += 1
         Dim flx2 = False
-        Select Case c1
+        Select Case c2
             Case 0
                 ' Timer1 ticks every 1000 ms, so nx counts seconds: 1200 is 20 minutes, and each
-                ' step of c1 adds 20 minutes up to 7200 (2 hours). A c1 outside 0 to 5 never
+                ' step of c2 adds 20 minutes up to 7200 (2 hours). A c2 outside 0 to 5 never
                 ' triggers a refresh.
                 If nx >= 1200 Then flx2 = True
             Case 1
@@ -711,7 +718,7 @@ Public Class Form1
             Dim a2 As Date = FormatDateTime(Now, vbShortDate) & " " & Mid(s2, 1, 2) & ":00:00"
             Dim t = DateDiff(DateInterval.Minute, a1, Now)
 
-            If (t > 0) And (uhr.Hour = a2.Hour - a1.Hour) And (uhr.Minute = 1) And (uhr.Second < 6) Then
+            If (t > 0) And (uhr.Hour = a2.Hour) And (uhr.Minute = 1) And (uhr.Second < 6) Then
                 kalenderdelete()
                 kalenderset()
                 Sleep(5000)

@@ -22,6 +22,7 @@ Partial Class Form3
         Me.Label1 = New System.Windows.Forms.Label
         Me.ComboBox1 = New System.Windows.Forms.ComboBox
         Me.CheckBox1 = New System.Windows.Forms.CheckBox
+        Me.ComboBox4 = New System.Windows.Forms.ComboBox
         Me.CheckBox2 = New System.Windows.Forms.CheckBox
         Me.ComboBox2 = New System.Windows.Forms.ComboBox
         Me.CheckBox3 = New System.Windows.Forms.CheckBox
@@ -51,9 +52,18 @@ Partial Class Form3
         '
         Me.CheckBox1.Location = New System.Drawing.Point(6, 36)
         Me.CheckBox1.Name = "CheckBox1"
-        Me.CheckBox1.Size = New System.Drawing.Size(228, 20)
+        Me.CheckBox1.Size = New System.Drawing.Size(144, 20)
         Me.CheckBox1.TabIndex = 1
-        Me.CheckBox1.Text = "Automatisch aktualisieren"
+        Me.CheckBox1.Text = "Aktualisieren alle:"
+        '
+        'ComboBox4
+        '
+        Me.ComboBox4.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
+        Me.ComboBox4.Items.AddRange(New Object() {"20 min", "40 min", "60 min", "80 min", "100 min", "120 min"})
+        Me.ComboBox4.Location = New System.Drawing.Point(154, 34)
+        Me.ComboBox4.Name = "ComboBox4"
+        Me.ComboBox4.Size = New System.Drawing.Size(80, 22)
+        Me.ComboBox4.TabIndex = 8
         '
         'CheckBox2
         '
@@ -114,6 +124,7 @@ Partial Class Form3
         Me.Controls.Add(Me.CheckBox3)
         Me.Controls.Add(Me.ComboBox2)
         Me.Controls.Add(Me.CheckBox2)
+        Me.Controls.Add(Me.ComboBox4)
         Me.Controls.Add(Me.CheckBox1)
         Me.Controls.Add(Me.ComboBox1)
         Me.Controls.Add(Me.Label1)
@@ -125,6 +136,7 @@ Partial Class Form3
     Friend WithEvents Label1 As System.Windows.Forms.Label
     Friend WithEvents ComboBox1 As System.Windows.Forms.ComboBox
     Friend WithEvents CheckBox1 As System.Windows.Forms.CheckBox
+    Friend WithEvents ComboBox4 As System.Windows.Forms.ComboBox
     Friend WithEvents CheckBox2 As System.Windows.Forms.CheckBox
     Friend WithEvents ComboBox2 As System.Windows.Forms.ComboBox
     Friend WithEvents CheckBox3 As System.Windows.Forms.CheckBox

@@ -4,7 +4,7 @@ Public Class Form3
         If Sprache = 1 Then
             Me.Text = "Common"
             Label1.Text = "Temperature:"
-            CheckBox1.Text = "Refresh automatically"
+            CheckBox1.Text = "Refresh every:"
             CheckBox2.Text = "Clock timer, start:"
             CheckBox3.Text = "Clock timer, end:"
             CheckBox4.Text = "Keep the device on"
@@ -15,6 +15,7 @@ Public Class Form3
         Next
         ComboBox1.SelectedIndex = c1
         CheckBox1.Checked = cx1
+        ComboBox4.SelectedIndex = c2
         CheckBox2.Checked = sx1
         ComboBox2.SelectedItem = s1
         CheckBox3.Checked = sx2
@@ -26,6 +27,7 @@ Public Class Form3
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
         c1 = ComboBox1.SelectedIndex
         cx1 = CheckBox1.Checked
+        c2 = ComboBox4.SelectedIndex
         sx1 = CheckBox2.Checked
         s1 = ComboBox2.SelectedItem
         sx2 = CheckBox3.Checked

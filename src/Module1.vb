@@ -10,9 +10,10 @@ Module Module1
     ' save gates luftsave: True only after a fresh download.
     Public save As Boolean
     Public nx As Integer
-    ' c1: 0 Celsius, 1 Fahrenheit. cx1: refresh automatically. sx1/s1 and sx2/s2: start and end
-    ' hour of the clock timer, e.g. "07:00". sx4: keep the device from switching itself off.
-    Public c1 As Integer
+    ' c1: 0 Celsius, 1 Fahrenheit. cx1: refresh automatically, every 20 minutes times (c2 + 1).
+    ' sx1/s1 and sx2/s2: start and end hour of the clock timer, e.g. "07:00". sx4: keep the device
+    ' from switching itself off.
+    Public c1, c2 As Integer
     Public cx1, sx1, sx2, sx4 As Boolean
     Public s1, s2 As String
 
@@ -30,6 +31,7 @@ Module Module1
         sx2 = False
         s2 = "22:00"
         sx4 = False
+        c2 = 0
         ' A missing file leaves the defaults.
         Dim str As StreamReader = File.OpenText(Pfad & "Einstellungen.dat")
         dropfile = str.ReadLine
@@ -40,6 +42,7 @@ Module Module1
         sx2 = str.ReadLine
         s2 = str.ReadLine
         sx4 = str.ReadLine
+        c2 = str.ReadLine
         str.Close()
     End Sub
 
@@ -54,6 +57,7 @@ Module Module1
         str.WriteLine(sx2)
         str.WriteLine(s2)
         str.WriteLine(sx4)
+        str.WriteLine(c2)
         str.Close()
     End Sub
 

@@ -26,6 +26,7 @@ Public Class DialogTests
         f3.Show()
         f3.ComboBox1.SelectedIndex = 1
         f3.CheckBox1.Checked = True
+        f3.ComboBox4.SelectedIndex = 2
         f3.CheckBox2.Checked = True
         f3.ComboBox2.SelectedItem = "06:00"
         f3.Button1.PerformClick()
@@ -36,6 +37,7 @@ Public Class DialogTests
         lesen()
         Assert.Equal(1, c1)
         Assert.True(cx1)
+        Assert.Equal(2, c2)
         Assert.True(sx1)
         Assert.Equal("06:00", s1)
         Assert.False(sx2)
@@ -43,6 +45,7 @@ Public Class DialogTests
         f.MenuItem3.PerformClick()
         Assert.Equal("41°F", f.Label2.Text)
         c1 = 0
+        c2 = 0
         f.Close()
     End Sub
 

@@ -74,7 +74,9 @@ Public Class Form1Tests
     Sub Automatisch_aktualisieren_nach_20_Minuten()
         Dim f = starten("de-DE")
         dropfile = seite()
-        c1 = 0
+        ' Fahrenheit leaves the interval at 20 minutes.
+        c1 = 1
+        c2 = 0
         cx1 = True
         f.Timer1.Enabled = True
         nx = 1198
@@ -82,8 +84,9 @@ Public Class Form1Tests
         Do Until File.Exists(Pfad & "wetter.xml") Or Now > bis
             Windows.Forms.Application.DoEvents()
         Loop
-        Assert.Equal("5°C", f.Label2.Text)
+        Assert.Equal("41°F", f.Label2.Text)
         Assert.Equal(0, nx)
+        c1 = 0
         f.Close()
     End Sub
 
