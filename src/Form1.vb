@@ -396,12 +396,12 @@ Public Class Form1
         If Not alt Is Nothing Then alt.Dispose()
         Dim g As Graphics = Graphics.FromImage(bmp)
 
-        Dim Strift1 As Pen = New Pen(farben.color1)
-        Dim strift2 As Pen = New Pen(farben.color2)
-        Dim strinsel1 As SolidBrush = New SolidBrush(farben.color1)
-        Dim strinsel2 As SolidBrush = New SolidBrush(farben.color2)
+        Dim stift1 As Pen = New Pen(farben.color1)
+        Dim stift2 As Pen = New Pen(farben.color2)
+        Dim pinsel1 As SolidBrush = New SolidBrush(farben.color1)
+        Dim pinsel2 As SolidBrush = New SolidBrush(farben.color2)
         ' ***********
-        g.FillRectangle(strinsel1, 0, 0, picLuft.Width, picLuft.Height)
+        g.FillRectangle(pinsel1, 0, 0, picLuft.Width, picLuft.Height)
         '*************************************************
         Dim strPfad = Pfad & "Luftdruck.dat"
         Dim Str1 As System.IO.StreamReader = System.IO.File.OpenText(strPfad)
@@ -430,25 +430,24 @@ Public Class Form1
         '-----------
         For i = 0 To 4
             Dim paint = zx + picLuft.Width * i / 5
-            Dim paint2 = picLuft.Height
             ' The scale spans 900 to 1010 mb over the picture height. The bar is drawn from its top,
             ' hx2 above the bottom edge, with the positive height hx2. With height 54, 950 mb gives
             ' 50*54/110 ≈ 24.5 px.
             Dim hx2 = Int(strY(i) - 900) * picLuft.Height / 110 * hx
-            g.FillRectangle(strinsel2, CInt(paint), CInt(paint2 - hx2), CInt(balken), CInt(hx2))
+            g.FillRectangle(pinsel2, CInt(paint), CInt(picLuft.Height - hx2), CInt(balken), CInt(hx2))
             '----------
             For i2 = picLuft.Height To 0 Step schwelle
-                g.DrawLine(Strift1, CInt(paint), CInt(i2), CInt(paint + balken), CInt(i2))
+                g.DrawLine(stift1, CInt(paint), CInt(i2), CInt(paint + balken), CInt(i2))
             Next
         Next
         ' The reference line marks 1000 mb. With height 54 it sits at y ≈ 4.9.
         Dim y = picLuft.Height - (100 * picLuft.Height / 110) * hx
-        g.DrawLine(strift2, 0, CInt(y), picLuft.Width, CInt(y))
+        g.DrawLine(stift2, 0, CInt(y), picLuft.Width, CInt(y))
         g.Dispose()
-        Strift1.Dispose()
-        strift2.Dispose()
-        strinsel1.Dispose()
-        strinsel2.Dispose()
+        stift1.Dispose()
+        stift2.Dispose()
+        pinsel1.Dispose()
+        pinsel2.Dispose()
     End Sub
 
     Private Sub MenuItem6_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem6.Click
