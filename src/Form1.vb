@@ -218,18 +218,18 @@ Public Class Form1
         '------------------
         strx = cut(temp, "<span class=" & b1 & "sky" & b1 & ">", "</span>")
 
-        Dim eng, deu, groesse
-        eng = ""
+        Dim symbol, deu, groesse
+        symbol = ""
         groesse = ""
         deu = ""
         Dim eng2 = strx
-        xmls(strx, deu, eng, groesse)
+        xmls(strx, deu, symbol, groesse)
 
         ' English mode always shows the site's own sky text; only the glyph comes from the table.
         If Sprache = 1 Then deu = strx
         Dim fontx As Font = New Font("Weather", CSng(groesse), FontStyle.Regular)
         Label3.Font = fontx
-        Label3.Text = eng
+        Label3.Text = symbol
 
         ' Empty German text falls back to the untranslated sky text.
         If deu = "" Then deu = eng2
@@ -239,11 +239,10 @@ Public Class Form1
     End Sub
 
     ''' <summary>
-    ''' Arguments bind by position. The caller's strx arrives as eng and its deu as deu. The
-    ''' caller's eng receives column 2, the glyph drawn in the Weather font, and groesse receives
-    ''' column 3, its font size.
+    ''' Looks up the sky text eng by its start in the symbol table. eng and deu receive the row's
+    ''' English and German text, symbol the glyph drawn in the Weather font, groesse its font size.
     ''' </summary>
-    Sub xmls(ByRef eng, ByRef deu, ByRef b, ByRef s)
+    Sub xmls(ByRef eng, ByRef deu, ByRef symbol, ByRef groesse)
         On Error Resume Next
         Dim source As String = Pfad & "wettersymbole.xml"
         Dim ds As DataSet
@@ -267,12 +266,12 @@ Public Class Form1
         Dim str3 = CStr(dv.Item(0).Row.Item(3))
         eng = strx
         deu = str1
-        b = str2
-        s = str3
+        symbol = str2
+        groesse = str3
         '-------------
         If str1 = "" Then
             deu = ""
-            s = 65
+            groesse = 65
         End If
         ' With no match deu is cleared, so readxml shows the raw sky text instead.
         If counter = 0 Then
