@@ -487,7 +487,7 @@ Public Class Form1
         On Error Resume Next
         Dim vollmond, neumond
         Dim date2, date3, date4, date5, datum As Date
-        Dim zykmond, herbst As Double
+        Dim zykmond, tage As Double
         Dim zeit = Now()
         Dim osterM = osterMond(Year(zeit))
         Dim wochentag = Weekday(zeit)
@@ -498,7 +498,7 @@ Public Class Form1
         Dim ausgabe, neu1, neu2, voll1, voll2 As String
         Dim ficheck = False
         Dim jahr = Now.Year
-        Dim vollmond2, neumond2, differenzpb
+        Dim vollmond2, neumond2, differenz
 
         If Sprache = 0 Then
             vollmond = "Vollmond"
@@ -522,13 +522,13 @@ Public Class Form1
             ' Starts four synodic months (4 * 29.53 = 118.12 days) before the Easter full moon and
             ' steps one month at a time through the year. date2 is a full moon; date3, date4 and
             ' date5 are one, two and three quarters later.
-            For herbst = -118.12 To 365 Step 29.53
+            For tage = -118.12 To 365 Step 29.53
                 ' Hours are added so fractional days count. Formatting as a short date drops the
                 ' time of day.
-                date2 = FormatDateTime(DateAdd("h", herbst * 24, osterM), vbShortDate)
-                date3 = FormatDateTime(DateAdd("h", (zykmond + herbst) * 24, osterM), vbShortDate)
-                date4 = FormatDateTime(DateAdd("h", (zykmond * 2 + herbst) * 24, osterM), vbShortDate)
-                date5 = FormatDateTime(DateAdd("h", (zykmond * 3 + herbst) * 24, osterM), vbShortDate)
+                date2 = FormatDateTime(DateAdd("h", tage * 24, osterM), vbShortDate)
+                date3 = FormatDateTime(DateAdd("h", (zykmond + tage) * 24, osterM), vbShortDate)
+                date4 = FormatDateTime(DateAdd("h", (zykmond * 2 + tage) * 24, osterM), vbShortDate)
+                date5 = FormatDateTime(DateAdd("h", (zykmond * 3 + tage) * 24, osterM), vbShortDate)
 
                 ' A phase is taken only if it falls in the current week and the current year.
                 If WocheX(date2) = woche2 And jahr = date2.Year Then
@@ -573,8 +573,8 @@ Public Class Form1
                 Exit Do
             End If
             ' If the phase found is already past, the next week is searched.
-            differenzpb = DateDiff(DateInterval.Day, datum, Now)
-            If differenzpb > 0 Then
+            differenz = DateDiff(DateInterval.Day, datum, Now)
+            If differenz > 0 Then
                 woche2 = woche2 + 1
             Else
                 Exit Do
@@ -582,10 +582,10 @@ Public Class Form1
         Loop
 
 
-        differenzpb = DateDiff(DateInterval.Day, Now, datum)
+        differenz = DateDiff(DateInterval.Day, Now, datum)
         ' The glyph in the Moon Phases font is shifted by the days until the phase. A full moon in
         ' 2 days shows Chr(Asc("N") - 2) = "L".
-        ausgabe = Chr(Asc(ausgabe) - differenzpb)
+        ausgabe = Chr(Asc(ausgabe) - differenz)
         Label9.Text += dateteil
         Label10.Text = ausgabe
     End Sub
