@@ -227,8 +227,7 @@ Public Class Form1
 
         ' English mode always shows the site's own sky text; only the glyph comes from the table.
         If Sprache = 1 Then deu = strx
-        Dim fontx As Font = New Font("Weather", CSng(groesse), FontStyle.Regular)
-        Label3.Font = fontx
+        Label3.Font = New Font("Weather", CSng(groesse), FontStyle.Regular)
         Label3.Text = symbol
 
         ' Empty German text falls back to the untranslated sky text.
@@ -310,16 +309,12 @@ Public Class Form1
             If c1 = 0 Then
                 Dim y = Mid(x, 1, Len(x) - 2)
                 x = Int((y - 32) * 5 / 9) & "°C"
-            Else
-                x = x
             End If
         End If
         If InStr(x, "°C") Then
             If c1 = 1 Then
                 Dim y = Mid(x, 1, Len(x) - 2)
                 x = Int((y * 9 / 5) + 32) & "°F"
-            Else
-                x = x
             End If
         End If
         Return x
@@ -490,7 +485,6 @@ Public Class Form1
         Dim zykmond, tage As Double
         Dim zeit = Now()
         Dim osterM = osterMond(Year(zeit))
-        Dim wochentag = Weekday(zeit)
         Dim woche2 = WocheX(zeit)
         ' One quarter of the synodic month: 29.53 / 4 = 7.3825 days.
         zykmond = 7.3825
@@ -596,7 +590,7 @@ Public Class Form1
         Dim weekstart = DayOfWeek.Monday
         ' Weeks start on Monday, and week 1 is the first with four days in the new year. English
         ' mode adds one.
-        WocheX = gc.GetWeekOfYear(Thisdate, CalendarWeekRule.FirstFourDayWeek, CInt(weekstart))
+        WocheX = gc.GetWeekOfYear(Thisdate, CalendarWeekRule.FirstFourDayWeek, weekstart)
         If Sprache = 1 Then
             WocheX = WocheX + 1
         End If
@@ -805,8 +799,7 @@ Public Class Form1
         End If
 
         x.Save(str)
-        Dim strPfad = str
-        Dim str1 As System.IO.StreamReader = System.IO.File.OpenText(strPfad)
+        Dim str1 As System.IO.StreamReader = System.IO.File.OpenText(str)
         Dim str2 = str1.ReadToEnd
         str1.Close()
         mouse(0)
