@@ -123,8 +123,8 @@ Public Class Form1
         str3.Close()
         ''''''''''
         '--------------------
-        Dim nl = Chr(13) & Chr(10)
-        b1 = Chr(34)
+        Dim nl = vbCrLf
+        b1 = ControlChars.Quote
         ' The degree entity is decoded first so temperatur() can find "°F" or "°C" in each cut
         ' value.
         temp = Replace(temp, "&#176;", "°")
@@ -750,12 +750,12 @@ Public Class Form1
         Dim str As System.IO.StreamReader = System.IO.File.OpenText(strPfad)
         Dim strx = str.ReadToEnd
         str.Close()
-        If Sprache = 0 Then MsgBoxB(strx, 32, "Hilfe...")
-        If Sprache = 1 Then MsgBoxB(strx, 32, "Help...")
+        If Sprache = 0 Then MsgBoxB(strx, MsgBoxStyle.Question, "Hilfe...")
+        If Sprache = 1 Then MsgBoxB(strx, MsgBoxStyle.Question, "Help...")
     End Sub
 
     Private Sub MenuItem13_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem13.Click
-        Dim nl = Chr(13) & Chr(10)
+        Dim nl = vbCrLf
         Dim str
         If Sprache = 0 Then
             str = "Programm: © Torvirel.de"

@@ -156,7 +156,7 @@ Module Module1
     End Sub
 
     Sub Programminfo()
-        Dim nl = Chr(13) & Chr(10)
+        Dim nl = vbCrLf
         If Sprache = 0 Then MsgBox("Programm: " & app & nl & "Version: " & ver & nl & nl & "© Torvirel.de", MsgBoxStyle.Information, "Info...")
         If Sprache = 1 Then MsgBox("Program: " & app & nl & "Version: " & ver & nl & nl & "© Torvirel.de", MsgBoxStyle.Information, "Info...")
     End Sub
